@@ -70,7 +70,7 @@ Public Class Form3
     End Sub
     ' 检查用户点击的时候有没有选到网址上
     Private Sub RichTextBox1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkClickedEventArgs) Handles RichTextBox1.LinkClicked
-
+        Me.Navigate(e.LinkText)  '在阅读器自带的浏览器里打开点到的网址
     End Sub
 
     '阅读区选中内容改变时候干嘛
