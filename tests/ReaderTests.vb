@@ -3,8 +3,8 @@ Imports System.Reflection
 
 Public Class ReaderTests
 
-    Private Shared Sub Raise(ByVal target As Control, ByVal method As String, ByVal args As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {args})
+    Private Shared Sub CallProtected(ByVal target As Control, ByVal method As String, ByVal argument As Object)
+        target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {argument})
     End Sub
 
     <Fact>
@@ -29,7 +29,7 @@ Public Class ReaderTests
                    Ui.MainWindow().Hide()
                    reader = Ui.Reader()
                    Dim close = Message.Create(reader.Handle, &H112, New IntPtr(&HF060), IntPtr.Zero)
-                   reader.GetType().GetMethod("WndProc", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(reader, New Object() {close})
+                   CallProtected(reader, "WndProc", close)
                    Assert.False(reader.Visible)
                    Assert.True(Ui.MainWindow().Visible)
                End Sub)
@@ -92,12 +92,12 @@ Public Class ReaderTests
                    Dim reader = Ui.Reader()
                    reader.RichTextBox1.Text = "old text"
                    Dim text As New DragEventArgs(New DataObject(DataFormats.StringFormat, "dropped"), 0, 0, 0, DragDropEffects.All, DragDropEffects.None)
-                   Raise(reader.RichTextBox1, "OnDragEnter", text)
+                   CallProtected(reader.RichTextBox1, "OnDragEnter", text)
                    Assert.Equal(DragDropEffects.Copy, text.Effect)
                    Dim picture As New DragEventArgs(New DataObject(DataFormats.Bitmap, New Bitmap(1, 1)), 0, 0, 0, DragDropEffects.All, DragDropEffects.Copy)
-                   Raise(reader.RichTextBox1, "OnDragEnter", picture)
+                   CallProtected(reader.RichTextBox1, "OnDragEnter", picture)
                    Assert.Equal(DragDropEffects.None, picture.Effect)
-                   Raise(reader.RichTextBox1, "OnDragDrop", text)
+                   CallProtected(reader.RichTextBox1, "OnDragDrop", text)
                    Assert.Equal("dropped", reader.RichTextBox1.Text)
                End Sub)
     End Sub

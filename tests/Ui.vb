@@ -39,6 +39,7 @@ Friend Module Ui
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                       Dim ok As Button = Find(Of Button)(f, Function(b) b.Text = "OK")
                                        If f.Text = "Save As" Or f.Text = "Open" Then
                                            If fileName Is Nothing Then
                                                Find(Of Button)(f, Function(b) b.Text = "Cancel").PerformClick()
@@ -46,9 +47,9 @@ Friend Module Ui
                                                Find(Of ComboBox)(f, Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = fileName
                                                Find(Of Button)(f, Function(b) b.Text = "Save" Or b.Text = "Open").PerformClick()
                                            End If
-                                       ElseIf Find(Of Button)(f, Function(b) b.Text = "OK") IsNot Nothing Then
+                                       ElseIf ok IsNot Nothing Then
                                            messages += 1
-                                           Find(Of Button)(f, Function(b) b.Text = "OK").PerformClick()
+                                           ok.PerformClick()
                                        End If
                                    Next
                                End Sub
