@@ -80,8 +80,11 @@ Public Class Form3
 
     ' 把阅读区选中的内容设置为红色,并且添加到生词列表
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
-        ' newwordCounter is the next free slot, from 0 to 300. An empty selection still takes a
-        ' slot. VB compares "" equal to Nothing, so addNewwordsToFile stops listing at that slot.
+        ' newwordCounter is the next free slot. An empty selection takes none: VB compares "" equal
+        ' to Nothing, so addNewwordsToFile would stop listing at that slot. The array doubles when
+        ' only its last slot is free, so that slot stays empty.
+        If RichTextBox1.SelectedText = "" Then Exit Sub
+        If Me.newwordCounter = UBound(Me.newwords) Then ReDim Preserve Me.newwords(2 * Me.newwordCounter)
         Me.newwords(Me.newwordCounter) = RichTextBox1.SelectedText '把选中的文字赋值给生词数组
         RichTextBox1.SelectionColor = Color.Red  '设置颜色为红色
         Me.newwordCounter += 1  '生词数组下标加一
@@ -89,7 +92,7 @@ Public Class Form3
 
     '把文本文件A的内容粘贴到文本文档B
     Private Sub addFileAtoB(ByVal A As String, ByVal B As String)
-        Dim lines(100) As String, noOfLines As Integer '声明一个字符串数组，最多存101行，定义文档里一共有多少行
+        Dim lines(100) As String, noOfLines As Integer '声明一个字符串数组，先存101行，存满时加倍，定义文档里一共有多少行
 
         Dim iFileStreamA As StreamReader = File.OpenText(A) '打开文件A
         noOfLines = 0
@@ -98,6 +101,7 @@ Public Class Form3
 
         Dim counter As Integer = 0
         Do While iFileStreamA.Peek <> -1   '用Peek判断是否到文件末尾
+            If noOfLines > UBound(lines) Then ReDim Preserve lines(2 * noOfLines)
             lines(noOfLines) = iFileStreamA.ReadLine()  '逐行读取文件A的内容，赋值给数组
             noOfLines = noOfLines + 1
         Loop
@@ -114,7 +118,7 @@ Public Class Form3
 
     '给文本中的每行添加标签，分段标签，分行标签可以是 p，br或者空
     Private Sub addTags(ByVal filename As String, ByVal fileB As String, ByVal tag As String)
-        Dim lines(100) As String, noOfLines As Integer '声明一个字符串数组，最多存101行，定义文档里一共有多少行
+        Dim lines(100) As String, noOfLines As Integer '声明一个字符串数组，先存101行，存满时加倍，定义文档里一共有多少行
 
         Dim iFileStream As StreamReader = File.OpenText(filename) '打开文件
         noOfLines = 0
@@ -122,6 +126,7 @@ Public Class Form3
 
         Dim counter As Integer = 0
         Do While iFileStream.Peek <> -1   '用Peek判断是否到文件末尾
+            If noOfLines > UBound(lines) Then ReDim Preserve lines(2 * noOfLines)
             lines(noOfLines) = iFileStream.ReadLine()  '逐行读取文件的内容，赋值给数组
             noOfLines = noOfLines + 1
         Loop
@@ -154,8 +159,8 @@ Public Class Form3
         output.WriteLine("<br>")
         output.WriteLine("<div id=""newwords"">")
         output.WriteLine("******NewWords******<br>")
-        ' This stops at the first empty slot, or before the last slot (index 300). Numbering
-        ' starts at 1, as in "1.apple<br>".
+        ' This stops at the first empty slot; Button4 keeps the last slot empty. Numbering starts
+        ' at 1, as in "1.apple<br>".
         While counter <> Newwords.Length - 1 And Newwords(counter) <> Nothing
             output.WriteLine(counter + 1 & "." & Newwords(counter) & "<br>")
             counter += 1

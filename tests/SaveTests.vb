@@ -34,6 +34,18 @@ Public Class SaveTests
     End Sub
 
     <Fact>
+    Sub SaveWritesArticleLongerThanHundredLines()
+        Dim page = Path.Combine(folder, "long.htm")
+        Ui.Run(Sub()
+                   Dim reader = Ui.Reader()
+                   reader.RichTextBox1.Text = String.Join(vbLf, Enumerable.Range(1, 150).Select(Function(n) "line" & n))
+                   AddWord(reader, "line150")
+                   Assert.Equal(1, Ui.ClickAnswering(reader.Button3, page))
+               End Sub)
+        Assert.Contains("line149<br>line150<br><br><br><div id=""newwords"">******NewWords******<br>1.line150<br></div>", File.ReadAllText(page))
+    End Sub
+
+    <Fact>
     Sub EmptyReadingAreaShowsMessageAndWritesNoPage()
         Dim page = Path.Combine(folder, "empty.htm")
         Ui.Run(Sub() Assert.Equal(1, Ui.ClickAnswering(Ui.Reader().Button3, page)))
