@@ -6,10 +6,8 @@ Public Class Form3
     Dim fileDir As String = My.Application.Info.DirectoryPath '获得程序所在目录
     '打开文件
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim aFileName As String = "" '选择的文件名
         If OpenFileDialog1.ShowDialog() = DialogResult.OK Then  '显示打开文件对话框
-            aFileName = OpenFileDialog1.FileName   '获得选择的文件名
-            RichTextBox1.LoadFile(aFileName, RichTextBoxStreamType.PlainText)  '加载文件
+            RichTextBox1.LoadFile(OpenFileDialog1.FileName, RichTextBoxStreamType.PlainText)  '加载选择的文件
         End If
     End Sub
     '保存文件
