@@ -254,7 +254,7 @@ Public Class Form3
 
     End Sub
 
-    Private Sub toolStripTextBox1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxAdress.KeyDown
+    Private Sub TextBoxAdress_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBoxAdress.KeyDown
         '仿真地址栏，判断输入完网址，按下enter之后到哪个网站
         If e.KeyCode = Keys.Enter Then
             Me.Navigate(TextBoxAdress.Text)
